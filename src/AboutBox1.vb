@@ -1,0 +1,12 @@
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'Show The Program Name And Version
+        lblAbout.Text = My.Application.Info.ProductName & " " & My.Application.Info.Version.ToString
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+    End Sub
+
+End Class

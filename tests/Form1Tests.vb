@@ -1,0 +1,78 @@
+' Drives the real Form1 as a user does, against the registry that MONO_REGISTRY_PATH points at.
+Public Class Form1Tests
+    Implements IDisposable
+
+    ' The path as Form1 spells it: Mono's registry caches each spelling of a key on its own.
+    Const OEMKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation\"
+    Private ReadOnly Form As New Win7Tweaker.Form1
+
+    Public Sub New()
+        Registry.LocalMachine.DeleteSubKeyTree(OEMKey, False)
+        For Each Item In {"AllFilesystemObjects\shellex", "Directory\Background\shell\empty", "Directory\shell\runas", "*\shell\Open With Notepad"}
+            Registry.ClassesRoot.DeleteSubKeyTree(Item, False)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Dispose()
+    End Sub
+
+    Private Function Find(ByVal Name As String) As Object
+        Return Form.Controls.Find(Name, True)(0)
+    End Function
+
+    ' Selects the tab that holds the button, then clicks it and closes the modal message box.
+    Private Sub Click(ByVal Tab As String, ByVal Button As String)
+        Find("TabControl1").SelectedTab = Find(Tab)
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If Box IsNot Form Then Box.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Find(Button).PerformClick()
+        Closer.Dispose()
+    End Sub
+
+    Private Sub ClickMenu(ByVal Menu As String, ByVal Item As String)
+        DirectCast(Form.MainMenuStrip.Items(Menu), ToolStripMenuItem).DropDownItems(Item).PerformClick()
+    End Sub
+
+    Private Function Checked() As Boolean()
+        Dim List As CheckedListBox = Find("cbxlstCXM")
+        Return Enumerable.Range(0, 4).Select(Function(i) List.GetItemChecked(i)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartShowsWhatTheRegistryHolds()
+        Dim Key = Registry.LocalMachine.CreateSubKey(OEMKey)
+        Key.SetValue("Manufacturer", "Contoso")
+        Key.SetValue("SupportPhone", "555-0100")
+        Key.SetValue("SupportURL", "http://contoso.example")
+        Key.SetValue("SupportHours", "9-5")
+        Key.Close()
+        Registry.ClassesRoot.CreateSubKey("*\shell\Open With Notepad\command")
+        Form.Show()
+        Assert.Equal({"Contoso", "555-0100", "http://contoso.example", "9-5"},
+                     {Find("txtMan").Text, Find("txtPhone").Text, Find("txtURL").Text, Find("txtHours").Text})
+        Assert.Equal({False, False, False, True}, Checked())
+    End Sub
+
+    <Fact>
+    Public Sub HelpAboutShowsNameAndVersionAndOkClosesIt()
+        Form.Show()
+        ClickMenu("mnuHelp", "mnuAbout")
+        Dim About = Application.OpenForms("AboutBox1")
+        Assert.Equal("Win7 Tweaker 1.0.0.0", About.Controls("lblAbout").Text)
+        DirectCast(About.Controls("btnOK"), Button).PerformClick()
+        Assert.True(About.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub FileExitClosesTheForm()
+        Form.Show()
+        ClickMenu("mnuFile", "mnuExit")
+        Assert.True(Form.IsDisposed)
+    End Sub
+End Class

@@ -44,6 +44,7 @@ Public Class Form1
                 txtHours.Text = RegOEMVals(2) 'Set SupportHours Textbox Value To Value From Registry
                 txtPhone.Text = RegOEMVals(3) 'Set SupportPhone Textbox Value To Value From Registry
                 txtURL.Text = RegOEMVals(4) 'Set SupportURL Textbox Value To Value From Registry
+                txtModel.Text = RegOEMVals(5) 'Set Model Textbox Value To Value From Registry
             ElseIf Method = "S" Then 'If Method Variable Is Set, Do The Below...
                 ' Empty fields are skipped, so clearing a box leaves the existing registry value
                 ' in place rather than erasing it.

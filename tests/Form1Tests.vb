@@ -75,4 +75,50 @@ Public Class Form1Tests
         ClickMenu("mnuFile", "mnuExit")
         Assert.True(Form.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub UpdateInfoWritesTheOEMValues()
+        Form.Show()
+        Find("txtMan").Text = "Contoso"
+        Find("txtPhone").Text = "555-0100"
+        Find("txtURL").Text = "http://contoso.example"
+        Find("txtHours").Text = "9-5"
+        Find("txtModel").Text = "T1000"
+        Click("tabOEM", "btnUpdate")
+        Dim Key = Registry.LocalMachine.OpenSubKey(OEMKey)
+        Assert.Equal({"Contoso", "555-0100", "http://contoso.example", "9-5", "T1000"},
+                     {"Manufacturer", "SupportPhone", "SupportURL", "SupportHours", "Model"}.Select(Function(Name) Key.GetValue(Name)))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateInfoLeavesTheValueOfAnEmptyBox()
+        Registry.LocalMachine.CreateSubKey(OEMKey).SetValue("Model", "T800")
+        Form.Show()
+        Find("txtModel").Text = ""
+        Find("txtMan").Text = "Contoso"
+        Click("tabOEM", "btnUpdate")
+        Dim Key = Registry.LocalMachine.OpenSubKey(OEMKey)
+        Assert.Equal("T800", Key.GetValue("Model"))
+        Assert.Equal("Contoso", Key.GetValue("Manufacturer"))
+    End Sub
+
+    <Fact>
+    Public Sub ReloadShowsTheRegistryValuesAgain()
+        Form.Show()
+        Find("txtMan").Text = "typed"
+        Dim Logo = IO.Path.Combine(IO.Path.GetTempPath(), "win7tweaker-logo.bmp")
+        Using Image As New Drawing.Bitmap(1, 1)
+            Image.Save(Logo)
+        End Using
+        Using Key = Registry.LocalMachine.CreateSubKey(OEMKey)
+            Key.SetValue("Manufacturer", "Fabrikam")
+            Key.SetValue("Model", "T1000")
+            Key.SetValue("Logo", Logo)
+        End Using
+        Find("pbxLogo").WaitOnLoad = True
+        Click("tabOEM", "btnReload")
+        Assert.Equal({"Fabrikam", "T1000"}, {Find("txtMan").Text, Find("txtModel").Text})
+        Assert.Equal(Logo, Find("pbxLogo").ImageLocation)
+        Assert.Equal(1, Find("pbxLogo").Image.Width)
+    End Sub
 End Class

@@ -121,7 +121,7 @@ Public Class Form1
             ' through the parent handles in strRegKey.
             RegKey(4) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\shell\runas")
             RegKey(5) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\shell\runas\command")
-            RegKey(6) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad\")
+            RegKey(6) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad")
             RegKey(7) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad\command")
 
             For i = 0 To 7
@@ -138,10 +138,10 @@ Public Class Form1
                 ' Each check box index matches the order of the cbxlstCXM items in the designer: 0
                 ' Copy To/Move To, 1 Empty Recycling Bin, 2 Command Prompt, 3 Notepad. Both keys
                 ' of a pair must exist for the box to be checked.
-                If CXMExist(0) And CXMExist(1) Then cbxlstCXM.SetItemCheckState(0, CheckState.Checked) 'If The Values Below Exist, Mark Check Box Checked
-                If CXMExist(2) And CXMExist(3) Then cbxlstCXM.SetItemCheckState(1, CheckState.Checked) 'If The Values Below Exist, Mark Check Box Checked
-                If CXMExist(4) And CXMExist(5) Then cbxlstCXM.SetItemCheckState(2, CheckState.Checked) 'If The Values Below Exist, Mark Check Box Checked
-                If CXMExist(6) And CXMExist(7) Then cbxlstCXM.SetItemCheckState(3, CheckState.Checked) 'If The Values Below Exist, Mark Check Box Checked
+                cbxlstCXM.SetItemChecked(0, CXMExist(0) And CXMExist(1)) 'If The Values Below Exist, Mark Check Box Checked, Else Unchecked
+                cbxlstCXM.SetItemChecked(1, CXMExist(2) And CXMExist(3)) 'If The Values Below Exist, Mark Check Box Checked, Else Unchecked
+                cbxlstCXM.SetItemChecked(2, CXMExist(4) And CXMExist(5)) 'If The Values Below Exist, Mark Check Box Checked, Else Unchecked
+                cbxlstCXM.SetItemChecked(3, CXMExist(6) And CXMExist(7)) 'If The Values Below Exist, Mark Check Box Checked, Else Unchecked
             End If
 
             If Method = "S" Then 'If Method Variable Is Set, Do The Below...

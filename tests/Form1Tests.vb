@@ -121,4 +121,46 @@ Public Class Form1Tests
         Assert.Equal(Logo, Find("pbxLogo").ImageLocation)
         Assert.Equal(1, Find("pbxLogo").Image.Width)
     End Sub
+
+    <Fact>
+    Public Sub UpdateInfoInstallsTheCheckedItems()
+        Form.Show()
+        For i = 0 To 3
+            Find("cbxlstCXM").SetItemChecked(i, True)
+        Next
+        Click("tabContext", "btnUpdate2")
+        Dim Root = Registry.ClassesRoot
+        Assert.NotNull(Root.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{C2FBB630-2971-11D1-A18C-00C04FD75D13}"))
+        Assert.NotNull(Root.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{C2FBB631-2971-11D1-A18C-00C04FD75D13}"))
+        Assert.NotNull(Root.OpenSubKey("Directory\Background\shell\empty\command"))
+        Assert.Equal("cmd.exe /s /k pushd ""%V""", Root.OpenSubKey("Directory\shell\runas\command").GetValue(""))
+        Assert.Equal("notepad.exe %1", Root.OpenSubKey("*\shell\Open With Notepad\command").GetValue(""))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateInfoRemovesAnUncheckedItemOnlyAndInstallsItAgain()
+        Form.Show()
+        For i = 0 To 3
+            Find("cbxlstCXM").SetItemChecked(i, True)
+        Next
+        Click("tabContext", "btnUpdate2")
+        Find("cbxlstCXM").SetItemChecked(3, False)
+        Click("tabContext", "btnUpdate2")
+        Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad"))
+        Assert.NotNull(Registry.ClassesRoot.OpenSubKey("Directory\shell\runas\command"))
+        Find("cbxlstCXM").SetItemChecked(3, True)
+        Click("tabContext", "btnUpdate2")
+        Assert.NotNull(Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad\command"))
+    End Sub
+
+    <Fact>
+    Public Sub ReloadChecksExactlyTheInstalledItems()
+        Registry.ClassesRoot.CreateSubKey("Directory\shell\runas\command")
+        Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\empty")
+        Form.Show()
+        Find("cbxlstCXM").SetItemChecked(3, True)
+        Find("cbxlstCXM").SetItemChecked(2, False)
+        Click("tabContext", "btnReload2")
+        Assert.Equal({False, False, True, False}, Checked())
+    End Sub
 End Class

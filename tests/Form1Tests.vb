@@ -39,6 +39,15 @@ Public Class Form1Tests
         DirectCast(Form.MainMenuStrip.Items(Menu), ToolStripMenuItem).DropDownItems(Item).PerformClick()
     End Sub
 
+    ' Starts Form1, checks the four context-menu items and clicks Update Info.
+    Private Sub InstallAllItems()
+        Form.Show()
+        For i = 0 To 3
+            Find("cbxlstCXM").SetItemChecked(i, True)
+        Next
+        Click("tabContext", "btnUpdate2")
+    End Sub
+
     Private Function Checked() As Boolean()
         Dim List As CheckedListBox = Find("cbxlstCXM")
         Return Enumerable.Range(0, 4).Select(Function(i) List.GetItemChecked(i)).ToArray()
@@ -124,11 +133,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub UpdateInfoInstallsTheCheckedItems()
-        Form.Show()
-        For i = 0 To 3
-            Find("cbxlstCXM").SetItemChecked(i, True)
-        Next
-        Click("tabContext", "btnUpdate2")
+        InstallAllItems()
         Dim Root = Registry.ClassesRoot
         Assert.NotNull(Root.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{C2FBB630-2971-11D1-A18C-00C04FD75D13}"))
         Assert.NotNull(Root.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{C2FBB631-2971-11D1-A18C-00C04FD75D13}"))
@@ -139,11 +144,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub UpdateInfoRemovesAnUncheckedItemOnlyAndInstallsItAgain()
-        Form.Show()
-        For i = 0 To 3
-            Find("cbxlstCXM").SetItemChecked(i, True)
-        Next
-        Click("tabContext", "btnUpdate2")
+        InstallAllItems()
         Find("cbxlstCXM").SetItemChecked(3, False)
         Click("tabContext", "btnUpdate2")
         Assert.Null(Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad"))

@@ -115,7 +115,8 @@ Public Class Form1Tests
     Public Sub ReloadShowsTheRegistryValuesAgain()
         Form.Show()
         Find("txtMan").Text = "typed"
-        Dim Logo = IO.Path.Combine(IO.Path.GetTempPath(), "win7tweaker-logo.bmp")
+        ' The image goes into the run's own fresh folder, beside the registry that it uses.
+        Dim Logo = IO.Path.Combine(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "logo.bmp")
         Using Image As New Drawing.Bitmap(1, 1)
             Image.Save(Logo)
         End Using

@@ -17,13 +17,14 @@ Public Class Form1
         ' Both tabs are loaded at startup in Read mode, the OEM tab first and then the context
         ' menu tab.
         RegistryEdit() 'Run The Registry Edit Function
-        Context() 'Run The Context Menu Tweaks Function
+        If Not Me.IsDisposed Then Context() 'Run The Context Menu Tweaks Function, Unless Registry Edit Closed The Form
     End Sub
 
     ''' <summary>
-    ''' Reads or writes the OEM support values under HKLM, depending on Method.
+    ''' Reads or writes the OEM support values under HKLM, depending on Method. Returns True when
+    ''' that worked.
     ''' </summary>
-    Private Sub RegistryEdit() 'Registry Edit Function For The OEM Info Tab
+    Private Function RegistryEdit() As Boolean 'Registry Edit Function For The OEM Info Tab
         Try 'Try To Do The Below
             Dim RegKey As Microsoft.Win32.RegistryKey
             Dim RegOEMVals(5) As String
@@ -55,6 +56,8 @@ Public Class Form1
                 If txtURL.Text <> "" Then RegKey.SetValue("SupportURL", txtURL.Text) 'Make Sure Code Is Not Writing The Value Of Nothing To The Registry
                 If txtModel.Text <> "" Then RegKey.SetValue("Model", txtModel.Text) 'Make Sure Code Is Not Writing The Value Of Nothing To The Registry
             End If
+            RegKey.Close() 'Close The Registry Key
+            Return True
         Catch ex As System.Security.SecurityException 'Account for For Security Exception
             MsgBox("Program Needs Elevation. Please Run Program As Administrator.")
             Me.Close()
@@ -66,13 +69,13 @@ Public Class Form1
             ' the form open.
             MsgBox(ex3.ToString)
         End Try
-    End Sub
+        Return False
+    End Function
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         'Button Handles Update Click, inside the OEM Info Tab
         Method = "S" 'Set Method Variable To Update (Set) The Registry
-        RegistryEdit() 'Run The Registry Edit Function
-        MsgBox("Registry Updated.")
+        If RegistryEdit() Then MsgBox("Registry Updated.") 'Run The Registry Edit Function, And Tell The User Only If It Worked
     End Sub
 
     Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
@@ -84,8 +87,7 @@ Public Class Form1
     Private Sub btnUpdate2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate2.Click
         'Button Handles Update Click, inside The Other Tweaks Tab->Context Menu Box
         Method = "S" 'Set Method Variable To Update (Set) The Registry
-        Context() 'Run The Context Function
-        MsgBox("Registry Updated.")
+        If Context() Then MsgBox("Registry Updated.") 'Run The Context Function, And Tell The User Only If It Worked
     End Sub
 
     Private Sub btnReload2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload2.Click
@@ -96,8 +98,9 @@ Public Class Form1
 
     ''' <summary>
     ''' Reads or writes the four Explorer context menu entries under HKCR, depending on Method.
+    ''' Returns True when that worked.
     ''' </summary>
-    Private Sub Context() 'Registry Edit Function For The Other Tweaks Tab
+    Private Function Context() As Boolean 'Registry Edit Function For The Other Tweaks Tab
         Try 'Try To Do The Below
             Dim RegKey(10) As Microsoft.Win32.RegistryKey
             Dim strRegKey(10) As Microsoft.Win32.RegistryKey
@@ -154,8 +157,8 @@ Public Class Form1
                     ' ends with both keys present and empty.
                     If CXMExist(0) Then strRegKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
                     If CXMExist(1) Then strRegKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
-                    strRegKey(0).CreateSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
-                    strRegKey(0).CreateSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
+                    strRegKey(0).CreateSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}").Close()
+                    strRegKey(0).CreateSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}").Close()
                 Else
                     If CXMExist(0) Then strRegKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
                     If CXMExist(1) Then strRegKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
@@ -176,6 +179,8 @@ Public Class Form1
                     strSubKey.SetValue("MUIVerb", "@shell32.dll,-10564")
                     strSubKey.SetValue("Position", "Bottom")
                     strSubKey2.SetValue("DelegateExecute", "{48527bb3-e8de-450b-8910-8c4099cb8624}")
+                    strSubKey.Close()
+                    strSubKey2.Close()
                 Else
                     If CXMExist(2) Then strRegKey(1).DeleteSubKeyTree("empty")
                 End If
@@ -192,6 +197,8 @@ Public Class Form1
                     ' The doubled quotes become one quote in the string, so "%V" stays quoted and
                     ' a folder path with spaces is passed as one argument.
                     strSubKey2.SetValue("", "cmd.exe /s /k pushd ""%V""")
+                    strSubKey.Close()
+                    strSubKey2.Close()
                 Else
                     If CXMExist(4) Then strRegKey(2).DeleteSubKeyTree("runas")
                 End If
@@ -204,10 +211,18 @@ Public Class Form1
                     strSubKey.SetValue("Icon", "notepad.exe,-2")
                     ' Explorer replaces %1 with the path of the clicked file.
                     strSubKey2.SetValue("", "notepad.exe %1")
+                    strSubKey.Close()
+                    strSubKey2.Close()
                 Else
                     If CXMExist(6) Then strRegKey(3).DeleteSubKeyTree("Open With Notepad")
                 End If
             End If
+
+            For i = 0 To 7 'Close The Registry Keys Opened Above
+                If RegKey(i) IsNot Nothing Then RegKey(i).Close()
+                If strRegKey(i) IsNot Nothing Then strRegKey(i).Close()
+            Next
+            Return True
 
         Catch ex As System.Security.SecurityException 'Account for For Security Exception
             MsgBox("Program Needs Elevation. Please Run Program As Administrator.")
@@ -221,7 +236,8 @@ Public Class Form1
             MsgBox("Program Error: " & ex3.ToString)
             Me.Close()
         End Try
-    End Sub
+        Return False
+    End Function
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         AboutBox1.Show()
     End Sub

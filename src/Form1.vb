@@ -103,17 +103,17 @@ Public Class Form1
     Private Function Context() As Boolean 'Registry Edit Function For The Other Tweaks Tab
         Try 'Try To Do The Below
             Dim RegKey(10) As Microsoft.Win32.RegistryKey
-            Dim strRegKey(10) As Microsoft.Win32.RegistryKey
+            Dim ParentKey(10) As Microsoft.Win32.RegistryKey
             Dim strRegKeyEnd(10) As String
             Dim CXMExist(10) As Boolean
 
             'Set Path For Parent Keys
-            strRegKey(0) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers")
+            ParentKey(0) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers")
             ' Parent keys are opened with CreateSubKey so they exist and are writable before child
             ' keys are deleted or created under them.
-            strRegKey(1) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell")
-            strRegKey(2) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Directory\shell")
-            strRegKey(3) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("*\shell")
+            ParentKey(1) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Directory\Background\shell")
+            ParentKey(2) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Directory\shell")
+            ParentKey(3) = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("*\shell")
 
             'Set Path For Actual Registry Keys
             RegKey(0) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{C2FBB630-2971-11D1-A18C-00C04FD75D13}", True)
@@ -121,7 +121,7 @@ Public Class Form1
             RegKey(2) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\empty", True)
             RegKey(3) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\empty\command", True)
             ' These keys are opened read-only because only their existence is checked. Writes go
-            ' through the parent handles in strRegKey.
+            ' through the parent handles in ParentKey.
             RegKey(4) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\shell\runas")
             RegKey(5) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("Directory\shell\runas\command")
             RegKey(6) = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("*\shell\Open With Notepad")
@@ -155,24 +155,24 @@ Public Class Form1
                 If cbxlstCXM.GetItemCheckState(0) = CheckState.Checked Then
                     ' The handler keys are removed and then recreated, so a checked item always
                     ' ends with both keys present and empty.
-                    If CXMExist(0) Then strRegKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
-                    If CXMExist(1) Then strRegKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
-                    strRegKey(0).CreateSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}").Close()
-                    strRegKey(0).CreateSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}").Close()
+                    If CXMExist(0) Then ParentKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
+                    If CXMExist(1) Then ParentKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
+                    ParentKey(0).CreateSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}").Close()
+                    ParentKey(0).CreateSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}").Close()
                 Else
-                    If CXMExist(0) Then strRegKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
-                    If CXMExist(1) Then strRegKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
+                    If CXMExist(0) Then ParentKey(0).DeleteSubKey("{C2FBB630-2971-11D1-A18C-00C04FD75D13}")
+                    If CXMExist(1) Then ParentKey(0).DeleteSubKey("{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
                 End If
 
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(1) = CheckState.Checked Then
                     ' DeleteSubKeyTree throws when the key is absent, so the existence flag guards
                     ' it. Deleting before recreating means a checked item is rebuilt from scratch.
-                    If CXMExist(2) Then strRegKey(1).DeleteSubKeyTree("empty")
-                    strSubKey = strRegKey(1).CreateSubKey("empty")
+                    If CXMExist(2) Then ParentKey(1).DeleteSubKeyTree("empty")
+                    strSubKey = ParentKey(1).CreateSubKey("empty")
                     ' The path is relative to the parent key, and CreateSubKey makes "empty" first
                     ' if needed, so the order of these two calls does not matter.
-                    strSubKey2 = strRegKey(1).CreateSubKey("empty\command")
+                    strSubKey2 = ParentKey(1).CreateSubKey("empty\command")
                     strSubKey.SetValue("CommandStateHandler", "{c9298eef-69dd-4cdd-b153-bdbc38486781}")
                     strSubKey.SetValue("Description", "@shell32.dll,-31332")
                     strSubKey.SetValue("Icon", "shell32.dll,-254")
@@ -182,14 +182,14 @@ Public Class Form1
                     strSubKey.Close()
                     strSubKey2.Close()
                 Else
-                    If CXMExist(2) Then strRegKey(1).DeleteSubKeyTree("empty")
+                    If CXMExist(2) Then ParentKey(1).DeleteSubKeyTree("empty")
                 End If
 
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(2) = CheckState.Checked Then
-                    If CXMExist(4) Then strRegKey(2).DeleteSubKeyTree("runas")
-                    strSubKey = strRegKey(2).CreateSubKey("runas")
-                    strSubKey2 = strRegKey(2).CreateSubKey("runas\command")
+                    If CXMExist(4) Then ParentKey(2).DeleteSubKeyTree("runas")
+                    strSubKey = ParentKey(2).CreateSubKey("runas")
+                    strSubKey2 = ParentKey(2).CreateSubKey("runas\command")
                     ' An empty name sets the key's default value, which Explorer shows as the menu
                     ' text.
                     strSubKey.SetValue("", "Open Command Window Here as Administrator")
@@ -200,27 +200,27 @@ Public Class Form1
                     strSubKey.Close()
                     strSubKey2.Close()
                 Else
-                    If CXMExist(4) Then strRegKey(2).DeleteSubKeyTree("runas")
+                    If CXMExist(4) Then ParentKey(2).DeleteSubKeyTree("runas")
                 End If
 
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(3) = CheckState.Checked Then
-                    If CXMExist(6) Then strRegKey(3).DeleteSubKeyTree("Open With Notepad")
-                    strSubKey = strRegKey(3).CreateSubKey("Open With Notepad")
-                    strSubKey2 = strRegKey(3).CreateSubKey("Open With Notepad\command")
+                    If CXMExist(6) Then ParentKey(3).DeleteSubKeyTree("Open With Notepad")
+                    strSubKey = ParentKey(3).CreateSubKey("Open With Notepad")
+                    strSubKey2 = ParentKey(3).CreateSubKey("Open With Notepad\command")
                     strSubKey.SetValue("Icon", "notepad.exe,-2")
                     ' Explorer replaces %1 with the path of the clicked file.
                     strSubKey2.SetValue("", "notepad.exe %1")
                     strSubKey.Close()
                     strSubKey2.Close()
                 Else
-                    If CXMExist(6) Then strRegKey(3).DeleteSubKeyTree("Open With Notepad")
+                    If CXMExist(6) Then ParentKey(3).DeleteSubKeyTree("Open With Notepad")
                 End If
             End If
 
             For i = 0 To 7 'Close The Registry Keys Opened Above
                 If RegKey(i) IsNot Nothing Then RegKey(i).Close()
-                If strRegKey(i) IsNot Nothing Then strRegKey(i).Close()
+                If ParentKey(i) IsNot Nothing Then ParentKey(i).Close()
             Next
             Return True
 

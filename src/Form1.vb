@@ -148,8 +148,8 @@ Public Class Form1
             End If
 
             If Method = "S" Then 'If Method Variable Is Set, Do The Below...
-                Dim strSubKey As Microsoft.Win32.RegistryKey
-                Dim strSubKey2 As Microsoft.Win32.RegistryKey
+                Dim MenuKey As Microsoft.Win32.RegistryKey
+                Dim CommandKey As Microsoft.Win32.RegistryKey
 
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(0) = CheckState.Checked Then
@@ -169,18 +169,18 @@ Public Class Form1
                     ' DeleteSubKeyTree throws when the key is absent, so the existence flag guards
                     ' it. Deleting before recreating means a checked item is rebuilt from scratch.
                     If CXMExist(2) Then ParentKey(1).DeleteSubKeyTree("empty")
-                    strSubKey = ParentKey(1).CreateSubKey("empty")
+                    MenuKey = ParentKey(1).CreateSubKey("empty")
                     ' The path is relative to the parent key, and CreateSubKey makes "empty" first
                     ' if needed, so the order of these two calls does not matter.
-                    strSubKey2 = ParentKey(1).CreateSubKey("empty\command")
-                    strSubKey.SetValue("CommandStateHandler", "{c9298eef-69dd-4cdd-b153-bdbc38486781}")
-                    strSubKey.SetValue("Description", "@shell32.dll,-31332")
-                    strSubKey.SetValue("Icon", "shell32.dll,-254")
-                    strSubKey.SetValue("MUIVerb", "@shell32.dll,-10564")
-                    strSubKey.SetValue("Position", "Bottom")
-                    strSubKey2.SetValue("DelegateExecute", "{48527bb3-e8de-450b-8910-8c4099cb8624}")
-                    strSubKey.Close()
-                    strSubKey2.Close()
+                    CommandKey = ParentKey(1).CreateSubKey("empty\command")
+                    MenuKey.SetValue("CommandStateHandler", "{c9298eef-69dd-4cdd-b153-bdbc38486781}")
+                    MenuKey.SetValue("Description", "@shell32.dll,-31332")
+                    MenuKey.SetValue("Icon", "shell32.dll,-254")
+                    MenuKey.SetValue("MUIVerb", "@shell32.dll,-10564")
+                    MenuKey.SetValue("Position", "Bottom")
+                    CommandKey.SetValue("DelegateExecute", "{48527bb3-e8de-450b-8910-8c4099cb8624}")
+                    MenuKey.Close()
+                    CommandKey.Close()
                 Else
                     If CXMExist(2) Then ParentKey(1).DeleteSubKeyTree("empty")
                 End If
@@ -188,17 +188,17 @@ Public Class Form1
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(2) = CheckState.Checked Then
                     If CXMExist(4) Then ParentKey(2).DeleteSubKeyTree("runas")
-                    strSubKey = ParentKey(2).CreateSubKey("runas")
-                    strSubKey2 = ParentKey(2).CreateSubKey("runas\command")
+                    MenuKey = ParentKey(2).CreateSubKey("runas")
+                    CommandKey = ParentKey(2).CreateSubKey("runas\command")
                     ' An empty name sets the key's default value, which Explorer shows as the menu
                     ' text.
-                    strSubKey.SetValue("", "Open Command Window Here as Administrator")
-                    strSubKey.SetValue("Icon", "C:\\Windows\\System32\\imageres.dll,-78")
+                    MenuKey.SetValue("", "Open Command Window Here as Administrator")
+                    MenuKey.SetValue("Icon", "C:\\Windows\\System32\\imageres.dll,-78")
                     ' The doubled quotes become one quote in the string, so "%V" stays quoted and
                     ' a folder path with spaces is passed as one argument.
-                    strSubKey2.SetValue("", "cmd.exe /s /k pushd ""%V""")
-                    strSubKey.Close()
-                    strSubKey2.Close()
+                    CommandKey.SetValue("", "cmd.exe /s /k pushd ""%V""")
+                    MenuKey.Close()
+                    CommandKey.Close()
                 Else
                     If CXMExist(4) Then ParentKey(2).DeleteSubKeyTree("runas")
                 End If
@@ -206,13 +206,13 @@ Public Class Form1
                 'If Checked, Do The Below Actions. If Not Checked Remove Key(s)
                 If cbxlstCXM.GetItemCheckState(3) = CheckState.Checked Then
                     If CXMExist(6) Then ParentKey(3).DeleteSubKeyTree("Open With Notepad")
-                    strSubKey = ParentKey(3).CreateSubKey("Open With Notepad")
-                    strSubKey2 = ParentKey(3).CreateSubKey("Open With Notepad\command")
-                    strSubKey.SetValue("Icon", "notepad.exe,-2")
+                    MenuKey = ParentKey(3).CreateSubKey("Open With Notepad")
+                    CommandKey = ParentKey(3).CreateSubKey("Open With Notepad\command")
+                    MenuKey.SetValue("Icon", "notepad.exe,-2")
                     ' Explorer replaces %1 with the path of the clicked file.
-                    strSubKey2.SetValue("", "notepad.exe %1")
-                    strSubKey.Close()
-                    strSubKey2.Close()
+                    CommandKey.SetValue("", "notepad.exe %1")
+                    MenuKey.Close()
+                    CommandKey.Close()
                 Else
                     If CXMExist(6) Then ParentKey(3).DeleteSubKeyTree("Open With Notepad")
                 End If

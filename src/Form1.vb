@@ -104,7 +104,6 @@ Public Class Form1
         Try 'Try To Do The Below
             Dim RegKey(10) As Microsoft.Win32.RegistryKey
             Dim ParentKey(10) As Microsoft.Win32.RegistryKey
-            Dim strRegKeyEnd(10) As String
             Dim CXMExist(10) As Boolean
 
             'Set Path For Parent Keys
